@@ -29,7 +29,7 @@ Friend Class Form1
             lArialBoldFontID = oGdPicture.PdfAddT1Font("Arial", True, False)
             lArialBoldItalicFontID = oGdPicture.PdfAddT1Font("Arial", True, True)
             lArialItalicFontID = oGdPicture.PdfAddT1Font("Arial", False, True)
-            lTNRFontID = oGdPicture.PdfAddT1Font("Times NewRoman", False, True)
+            lTNRFontID = oGdPicture.PdfAddT1Font("Times New Roman", False, True)
 
 
             'Modify the page dimensions (width of 20 cm, height of 15 cm) so the picture will be fully printed.
